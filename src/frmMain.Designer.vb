@@ -306,6 +306,12 @@ Partial Class frmMain
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents currentiplbl As System.Windows.Forms.Label
+    Friend WithEvents iptxt As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents closebtn As System.Windows.Forms.Button
     Friend WithEvents copybtn As System.Windows.Forms.Button
     Friend WithEvents notico As System.Windows.Forms.NotifyIcon

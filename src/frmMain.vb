@@ -413,7 +413,7 @@ Public Class frmMain
     '----------------------------------------------------------------------------------
     'Complete Network Information Tool
     Private Sub CompleteNetworkInformationToolToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompleteNetworkInformationToolToolStripMenuItem.Click
-        frmNetworkInfo.ShowDialog()
+        frmCompleteInfo.ShowDialog()
     End Sub
     '----------------------------------------------------------------------------------
     'Show Form

@@ -1,0 +1,14 @@
+' Stand-in for the outside updater, Update.exe, that the main window starts from the program
+' folder with the file-list address, the program's file name and the settings backup's name. It
+' downloads and installs nothing: it records the arguments it was given on standard output and in
+' Update.log beside itself, and ends.
+Imports System.IO
+
+Module Update
+
+    Sub Main(ByVal args As String())
+        Dim text As String = String.Join(Environment.NewLine, args) & Environment.NewLine
+        Console.Write(text)
+        File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Update.log"), text)
+    End Sub
+End Module

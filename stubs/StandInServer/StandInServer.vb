@@ -33,8 +33,11 @@ Module StandInServer
     Private Sub Answer(ByVal client As TcpClient, ByVal versionFile As String)
         Dim stream As NetworkStream = client.GetStream()
         Dim reader As New StreamReader(stream, Encoding.ASCII)
-        ' "GET http://host/path HTTP/1.1" through a proxy, "GET /path HTTP/1.1" without one.
-        Dim target As String = reader.ReadLine().Split(" "c)(1)
+        ' "GET http://host/path HTTP/1.1" through a proxy, "GET /path HTTP/1.1" without one; nothing
+        ' from a client that only connected.
+        Dim requestLine As String = reader.ReadLine()
+        If requestLine Is Nothing Then Return
+        Dim target As String = requestLine.Split(" "c)(1)
         Dim host As String = ""
         Dim line As String = reader.ReadLine()
         Do While Not String.IsNullOrEmpty(line)

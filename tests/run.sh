@@ -1,0 +1,12 @@
+#!/usr/bin/env bash
+# Builds the program, its stand-ins and its tests, and runs the tests under Mono with a fresh home
+# (settings and registry) and the stand-in server as the HTTP proxy. Needs DISPLAY (e.g. Xvfb).
+set -e
+cd "$(dirname "$0")"
+dotnet build ShowMyIP.Tests.vbproj -nologo -v q
+export HOME=$(mktemp -d)
+# On Windows HKCU\SOFTWARE\Microsoft\Windows\CurrentVersion\Run always exists; Mono's registry needs it made.
+mkdir -p "$HOME/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run"
+cd bin/Debug/net48
+rm -f Log.txt SettingsBackup.dat Update.log
+http_proxy=http://127.0.0.1:18181 MONO_IOMAP=all mono xunit.console.exe ShowMyIP.Tests.dll -noappdomain -parallel none "$@"

@@ -48,4 +48,131 @@ Public Class MainWindowTests
             Assert.Equal("127.0.0.1", OnUi(Function() Clipboard.GetText()))
         Next
     End Sub
+
+    <Fact>
+    Public Sub ExportThenImportBringsTheSettingsBack()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".dat")
+        OnUi(Sub()
+                 Settings.txtfontvar = New Font("DejaVu Sans", 10)
+                 Settings.txtcolorvar = Color.Red
+                 Settings.timertimeinmilisec = "5,0"
+                 Settings.rightclickcopyipvar = False
+                 Settings.playsoundvar = False
+             End Sub)
+        PostUi(Sub() Forms.frmMain.ExportSettingsToolStripMenuItem.PerformClick())
+        AnswerFileDialog(file)
+        WaitUntil(Function() IO.File.Exists(file) AndAlso IO.File.ReadAllText(file).Contains("Please dont modify"))
+        Assert.True(IO.File.GetAttributes(file).HasFlag(FileAttributes.ReadOnly))
+        OnUi(Sub() Settings.Reset())
+
+        PostUi(Sub() Forms.frmMain.ImportSettingsToolStripMenuItem.PerformClick())
+        AnswerFileDialog(file)
+        WaitUntil(Function() Settings.txtcolorvar = Color.Red)
+        OnUi(Sub()
+                 Assert.Equal("DejaVu Sans", Settings.txtfontvar.Name)
+                 Assert.Equal(10, Settings.txtfontvar.Size)
+                 Assert.Equal("5,0", Settings.timertimeinmilisec)
+                 Assert.False(Settings.rightclickcopyipvar)
+                 Assert.False(Settings.playsoundvar)
+                 Assert.Equal(Color.Red, Forms.frmMain.currentiplbl.ForeColor)
+                 Assert.Equal(5000, Forms.frmMain.timermain.Interval)
+                 Settings.Reset()
+                 Forms.frmMain.SetPropertise(True)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartedWithRRestoresTheBackupAndDeletesIt()
+        Dim backup As String = ProgramFile("SettingsBackup.dat")
+        File.WriteAllLines(backup, {"DejaVu Sans, 12pt", "Blue", "DejaVu Sans, 12pt", "Blue", "0", "False", "True", "True", "7,0",
+                                    "True", "True", "True", "True", "False", "True", "False"})
+        Using program As Process = RunProgram("/r")
+            Try
+                WaitUntil(Function() Not File.Exists(backup), 60)
+            Finally
+                program.Kill()
+            End Try
+        End Using
+        Dim saved As String = File.ReadAllText(Directory.GetFiles(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Show My IP"), "user.config", SearchOption.AllDirectories).Single())
+        Assert.Contains("<value>7,0</value>", saved)
+        Assert.Contains("<value>Blue</value>", saved)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckSaysLatestOrOffersTheNewerVersionAndStartsTheUpdater()
+        Try
+            WaitUntil(Function() Not Forms.frmMain.bgworkerupdate.IsBusy)
+            PostUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
+            Assert.Equal("Info: You are using the latest version of Show My IP Software.", AnswerMessageBox())
+
+            Publish("1.20")
+            File.Delete(ProgramFile("Update.log"))
+            WaitUntil(Function() Not Forms.frmMain.bgworkerupdate.IsBusy)
+            PostUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
+            Assert.Equal("Update Notification: Version 1.20 is available. Do you want to download & install the updates now ?", AnswerMessageBox(DialogResult.Yes))
+            WaitUntil(Function() File.Exists(ProgramFile("Update.log")))
+            Assert.Equal({"http://updates.example/updatefiles/smisoft/filelist.txt", "Show My IP.exe", "SettingsBackup.dat"}, File.ReadAllLines(ProgramFile("Update.log")))
+            Assert.Contains("SMISoft Settings File", File.ReadAllText(ProgramFile("SettingsBackup.dat")))
+        Finally
+            Publish("1.17")
+            OnUi(Sub()
+                     Forms.frmMain.WindowState = FormWindowState.Normal
+                     Forms.frmMain.timermain.Start()
+                 End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReadMeIsShippedInTheProgramFolder()
+        Using viewer As New RichTextBox
+            viewer.LoadFile(ProgramFile("Readme.rtf"))
+            Assert.Contains("Check for Updates", viewer.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTitleAndVersion()
+        PostUi(Sub() Forms.frmMain.AboutToolStripMenuItem.PerformClick())
+        Dim about As frmAbout = CType(WaitForForm(Function(f) TypeOf f Is frmAbout), frmAbout)
+        OnUi(Sub()
+                 Assert.Equal("About " & about.titlelbl.Text, about.Text)
+                 Assert.Equal("Version 1.17", about.versionlbl.Text)
+                 about.okbtn.PerformClick()
+             End Sub)
+        WaitUntil(Function() Not about.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub LogViewerListsNewestFirstCopiesAndClears()
+        File.WriteAllText(ProgramFile("Log.txt"), "12/1/2026 10:00:00 AM | 10.0.0.1" & vbCrLf & "12/2/2026 11:00:00 AM | 10.0.0.2" & vbCrLf)
+        PostUi(Sub() Forms.frmMain.LogViewerToolStripMenuItem.PerformClick())
+        Dim viewer As frmLogViewer = CType(WaitForForm(Function(f) TypeOf f Is frmLogViewer), frmLogViewer)
+        OnUi(Sub()
+                 Assert.Equal({"2", "1"}, viewer.LV1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                 viewer.LV1.Items(0).Selected = True
+                 viewer.copybtn.PerformClick()
+                 Assert.Equal("2 | 12/2/2026 11:00:00 AM | 10.0.0.2", Clipboard.GetText())
+             End Sub)
+        PostUi(Sub() viewer.clearbtn.PerformClick())
+        Assert.Equal("Confirmation: Do you really want to clear the logs?", AnswerMessageBox(DialogResult.Yes))
+        WaitUntil(Function() viewer.LV1.Items.Count = 0)
+        Assert.Equal("", File.ReadAllText(ProgramFile("Log.txt")))
+        OnUi(Sub() viewer.Close())
+
+        OnUi(Sub() Settings.logvar = False)
+        PostUi(Sub() Forms.frmMain.LogViewerToolStripMenuItem.PerformClick())
+        Assert.Equal("Logs: Logging is disabled. Please enable Logging feature from General Settings", AnswerMessageBox())
+        OnUi(Sub() Settings.logvar = True)
+    End Sub
+
+    <Fact>
+    Public Sub MinimizedGoesToTheTrayAndDoubleClickBringsItBack()
+        OnUi(Sub() Forms.frmMain.WindowState = FormWindowState.Minimized)
+        WaitUntil(Function() Not Forms.frmMain.ShowInTaskbar, 5)
+        OnUi(Sub()
+                 Assert.True(Forms.frmMain.notico.Visible)
+                 CallPrivate(Forms.frmMain.notico, "OnDoubleClick", EventArgs.Empty)
+             End Sub)
+        WaitUntil(Function() Forms.frmMain.WindowState = FormWindowState.Normal, 5)
+    End Sub
 End Class

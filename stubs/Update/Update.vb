@@ -9,6 +9,8 @@ Module Update
     Sub Main(ByVal args As String())
         Dim text As String = String.Join(Environment.NewLine, args) & Environment.NewLine
         Console.Write(text)
-        File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Update.log"), text)
+        ' The program starts it as "<folder>\Update.exe"; the backslash is made this system's separator.
+        Dim folder As String = Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, Path.DirectorySeparatorChar))
+        File.WriteAllText(Path.Combine(folder, "Update.log"), text)
     End Sub
 End Module

@@ -167,8 +167,15 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub MinimizedGoesToTheTrayAndDoubleClickBringsItBack()
-        OnUi(Sub() Forms.frmMain.WindowState = FormWindowState.Minimized)
-        WaitUntil(Function() Not Forms.frmMain.ShowInTaskbar, 5)
+        ' The window manager may pass over a request that comes while it is still mapping the window.
+        For attempt As Integer = 1 To 5
+            OnUi(Sub() Forms.frmMain.WindowState = FormWindowState.Minimized)
+            Try
+                WaitUntil(Function() Not Forms.frmMain.ShowInTaskbar, 2)
+                Exit For
+            Catch ex As TimeoutException When attempt < 5
+            End Try
+        Next
         OnUi(Sub()
                  Assert.True(Forms.frmMain.notico.Visible)
                  CallPrivate(Forms.frmMain.notico, "OnDoubleClick", EventArgs.Empty)

@@ -53,5 +53,13 @@ Public Class ProgramFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         StandIn.Stop()
+        ' Forms left to the finalizers at exit would be laid out after their fonts are finalized.
+        OnUi(Sub()
+                 For Each formField As Reflection.FieldInfo In GetType(Show_My_IP.My.MyProject.MyForms).GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+                     If GetType(Form).IsAssignableFrom(formField.FieldType) Then CType(formField.GetValue(Forms), Form)?.Dispose()
+                 Next
+                 GC.Collect()
+                 GC.WaitForPendingFinalizers()
+             End Sub)
     End Sub
 End Class

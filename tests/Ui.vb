@@ -24,17 +24,20 @@ Friend Module Ui
         Return context
     End Function
 
-    ''' <summary>Runs a step on the UI thread and waits for it.</summary>
+    ''' <summary>Runs a step on the UI thread and waits for it; a step held up by a window it opened fails after a minute.</summary>
     Function OnUi(Of T)(ByVal func As Func(Of T)) As T
         Dim result As T
         Dim failure As Exception = Nothing
-        uiContext.Send(Sub()
+        Dim done As New ManualResetEvent(False)
+        uiContext.Post(Sub()
                            Try
                                result = func()
                            Catch ex As Exception
                                failure = ex
                            End Try
+                           done.Set()
                        End Sub, Nothing)
+        If Not done.WaitOne(60000) Then Throw New TimeoutException("The step on the UI thread did not end in 60 s.")
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
         Return result
     End Function
@@ -46,9 +49,24 @@ Friend Module Ui
              End Function)
     End Sub
 
+    ''' <summary>Started steps that have not ended: a modal window they opened is still on the UI thread's stack.</summary>
+    Private pending As Integer
+
     ''' <summary>Starts a step on the UI thread without waiting: for a click that opens a modal window.</summary>
     Sub PostUi(ByVal action As Action)
-        uiContext.Post(Sub() action(), Nothing)
+        Interlocked.Increment(pending)
+        uiContext.Post(Sub()
+                           Try
+                               action()
+                           Finally
+                               Interlocked.Decrement(pending)
+                           End Try
+                       End Sub, Nothing)
+    End Sub
+
+    ''' <summary>Waits until the modal windows that started steps opened have all returned.</summary>
+    Sub WaitForModalsToReturn()
+        WaitUntil(Function() pending = 0)
     End Sub
 
     ''' <summary>Waits, while the UI thread pumps, until the condition read on it holds.</summary>
@@ -74,8 +92,9 @@ Friend Module Ui
     Function AnswerMessageBox(Optional ByVal answer As DialogResult = DialogResult.OK) As String
         Dim box As Form = WaitForForm(Function(f) f.GetType().Name = "MessageBoxForm")
         Return OnUi(Function()
-                        box.DialogResult = answer
-                        Return box.Text & ": " & CStr(Field(box, "msgbox_text"))
+                        Dim text As String = box.Text & ": " & CStr(Field(box, "msgbox_text"))
+                        CType(Field(box, "buttons"), Button()).First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = answer.ToString()).PerformClick()
+                        Return text
                     End Function)
     End Function
 

@@ -9,4 +9,5 @@ export HOME=$(mktemp -d)
 mkdir -p "$HOME/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run"
 cd bin/Debug/net48
 rm -f Log.txt SettingsBackup.dat Update.log
-http_proxy=http://127.0.0.1:18181 MONO_IOMAP=all mono xunit.console.exe ShowMyIP.Tests.dll -noappdomain -parallel none "$@"
+# The timeout ends a run that a failed test left hanging on an open window.
+http_proxy=http://127.0.0.1:18181 MONO_IOMAP=all timeout 1200 mono xunit.console.exe ShowMyIP.Tests.dll -noappdomain -parallel none "$@"

@@ -13,8 +13,13 @@ Public Class ToolTests
         Return CType(WaitForForm(Function(f) TypeOf f Is T), T)
     End Function
 
-    Private Shared Function TempFile(ByVal extension As String) As String
-        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & extension)
+    ''' <summary>Presses a Save button, answers its file dialog with a new file and returns what was written.</summary>
+    Private Shared Function SaveThrough(ByVal save As Button) As String
+        Dim report As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        PostUi(Sub() save.PerformClick())
+        AnswerFileDialog(report)
+        WaitUntil(Function() File.Exists(report))
+        Return File.ReadAllText(report)
     End Function
 
     <Fact>
@@ -25,11 +30,7 @@ Public Class ToolTests
                  info.copybtn.PerformClick()
                  Assert.Equal("lo", Clipboard.GetText())
              End Sub)
-        Dim report As String = TempFile(".txt")
-        PostUi(Sub() info.savebtn.PerformClick())
-        AnswerFileDialog(report)
-        WaitUntil(Function() File.Exists(report))
-        Assert.Contains("lo" & vbCrLf & "Description: ", File.ReadAllText(report))
+        Assert.Contains("lo" & vbCrLf & "Description: ", SaveThrough(info.savebtn))
 
         PostUi(Sub() info.ShowInterfaceDetails.PerformClick())
         Dim details As frmDetailedInfo = CType(WaitForForm(Function(f) TypeOf f Is frmDetailedInfo), frmDetailedInfo)
@@ -80,12 +81,9 @@ Public Class ToolTests
                  viewer.copybtn.PerformClick()
                  Assert.Equal("127.0.0.1", Clipboard.GetText())
              End Sub)
-        Dim report As String = TempFile(".txt")
-        PostUi(Sub() viewer.saveinfobtn.PerformClick())
-        AnswerFileDialog(report)
-        WaitUntil(Function() File.Exists(report))
-        Assert.Contains(" - " & Dns.GetHostName() & vbCrLf, File.ReadAllText(report))
-        Assert.Contains("IP Address : " & vbTab & " 127.0.0.1", File.ReadAllText(report))
+        Dim report As String = SaveThrough(viewer.saveinfobtn)
+        Assert.Contains(" - " & Dns.GetHostName() & vbCrLf, report)
+        Assert.Contains("IP Address : " & vbTab & " 127.0.0.1", report)
         OnUi(Sub()
                  viewer.clearbtn.PerformClick()
                  Assert.Equal("", viewer.tb1.Text)

@@ -110,12 +110,44 @@ Public Class MainWindowTests
             WaitUntil(Function() Not Forms.frmMain.bgworkerupdate.IsBusy)
             PostUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
             Assert.Equal("Update Notification: Version 1.20 is available. Do you want to download & install the updates now ?", AnswerMessageBox(DialogResult.Yes))
-            WaitUntil(Function() File.Exists(ProgramFile("Update.log")))
+            WaitUntil(Function() File.Exists(ProgramFile("Update.log")) AndAlso File.ReadAllLines(ProgramFile("Update.log")).Length = 3)
             Assert.Equal({"http://updates.example/updatefiles/smisoft/filelist.txt", "Show My IP.exe", "SettingsBackup.dat"}, File.ReadAllLines(ProgramFile("Update.log")))
             Assert.Contains("SMISoft Settings File", File.ReadAllText(ProgramFile("SettingsBackup.dat")))
         Finally
             Publish("1.17")
             OnUi(Sub()
+                     Forms.frmMain.WindowState = FormWindowState.Normal
+                     Forms.frmMain.timermain.Start()
+                 End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckReportsAnUnreachableServerAndUpdatesSilentlyWhenAutoUpdateIsOn()
+        StandIn.Stop()
+        Try
+            WaitUntil(Function() Not Forms.frmMain.bgworkerupdate.IsBusy)
+            PostUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
+            Assert.Equal("Problem: Enable to contact the server. Please try again later.", AnswerMessageBox())
+        Finally
+            StandIn.Start()
+        End Try
+
+        Publish("1.20")
+        File.Delete(ProgramFile("Update.log"))
+        File.Delete(ProgramFile("SettingsBackup.dat"))
+        Try
+            OnUi(Sub() Settings.autoupdatevar = True)
+            WaitUntil(Function() Not Forms.frmMain.bgworkerupdate.IsBusy)
+            OnUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
+            WaitUntil(Function() File.Exists(ProgramFile("Update.log")) AndAlso File.ReadAllLines(ProgramFile("Update.log")).Length = 3)
+            Assert.Contains("SMISoft Settings File", File.ReadAllText(ProgramFile("SettingsBackup.dat")))
+            Assert.Empty(OnUi(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()))
+        Finally
+            Publish("1.17")
+            File.SetAttributes(ProgramFile("SettingsBackup.dat"), FileAttributes.Normal)
+            OnUi(Sub()
+                     Settings.autoupdatevar = False
                      Forms.frmMain.WindowState = FormWindowState.Normal
                      Forms.frmMain.timermain.Start()
                  End Sub)

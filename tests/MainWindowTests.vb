@@ -34,7 +34,7 @@ Public Class MainWindowTests
         OnUi(Sub() Forms.frmMain.RefrToolStripMenuItem.PerformClick())
         WaitUntil(Function() Forms.frmMain.iptxt.Text = "127.0.0.1")
         Thread.Sleep(1000)
-        Assert.Empty(OnUi(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()))
+        Assert.Empty(OpenMessageBoxes())
         Assert.Equal("Current IP : 127.0.0.1", OnUi(Function() Forms.frmMain.notico.Text))
         Assert.Equal(logLines + 1, File.ReadAllLines(ProgramFile("Log.txt")).Length)
     End Sub
@@ -142,7 +142,7 @@ Public Class MainWindowTests
             OnUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
             WaitUntil(Function() File.Exists(ProgramFile("Update.log")) AndAlso File.ReadAllLines(ProgramFile("Update.log")).Length = 3)
             Assert.Contains("SMISoft Settings File", File.ReadAllText(ProgramFile("SettingsBackup.dat")))
-            Assert.Empty(OnUi(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()))
+            Assert.Empty(OpenMessageBoxes())
         Finally
             Publish("1.17")
             File.SetAttributes(ProgramFile("SettingsBackup.dat"), FileAttributes.Normal)

@@ -5,7 +5,7 @@ Public Class SettingsTests
 
     ''' <summary>Opens Tools > Settings on the given tab.</summary>
     Private Shared Function OpenSettings(ByVal tab As Func(Of frmSettings, TabPage)) As frmSettings
-        Dim window As frmSettings = ToolTests.Open(Of frmSettings)(Function() Forms.frmMain.SettingsToolStripMenuItem)
+        Dim window As frmSettings = Open(Of frmSettings)(Function() Forms.frmMain.SettingsToolStripMenuItem)
         OnUi(Sub() window.Settings.SelectedTab = tab(window))
         Return window
     End Function

@@ -6,13 +6,6 @@ Public Class ToolTests
     ''' <summary>A name that fails to resolve on this machine alone: its 70-letter label is refused before any query goes out.</summary>
     Friend Shared ReadOnly Unresolvable As String = New String("a"c, 70) & ".example"
 
-    ''' <summary>Opens a tool from the main window's menu, as a user does, and returns its window.</summary>
-    Friend Shared Function Open(Of T As Form)(ByVal item As Func(Of ToolStripMenuItem)) As T
-        WaitForModalsToReturn()
-        PostUi(Sub() item().PerformClick())
-        Return CType(WaitForForm(Function(f) TypeOf f Is T), T)
-    End Function
-
     ''' <summary>Presses a Save button, answers its file dialog with a new file and returns what was written.</summary>
     Private Shared Function SaveThrough(ByVal save As Button) As String
         Dim report As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")

@@ -88,6 +88,18 @@ Friend Module Ui
         Return found
     End Function
 
+    ''' <summary>Opens a window from the main window's menu, as a user does, and returns it.</summary>
+    Function Open(Of T As Form)(ByVal item As Func(Of ToolStripMenuItem)) As T
+        WaitForModalsToReturn()
+        PostUi(Sub() item().PerformClick())
+        Return CType(WaitForForm(Function(f) TypeOf f Is T), T)
+    End Function
+
+    ''' <summary>The message boxes open now, on any thread.</summary>
+    Function OpenMessageBoxes() As List(Of Form)
+        Return OnUi(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList())
+    End Function
+
     ''' <summary>Waits for a message box, answers it and returns its caption and text as "caption: text".</summary>
     Function AnswerMessageBox(Optional ByVal answer As DialogResult = DialogResult.OK) As String
         Dim box As Form = WaitForForm(Function(f) f.GetType().Name = "MessageBoxForm")

@@ -210,6 +210,7 @@ Public Class frmMain
 
         reader = New StreamReader(response.GetResponseStream())
         str = reader.ReadToEnd()
+        reader.Close()
 
         '$$ Regular Expression is used to remove HTML tags
         str = Regex.Replace(str, "<[^>]*>", "")

@@ -31,8 +31,13 @@ Public Class MainWindowTests
         Finally
             StandIn.Start()
         End Try
-        OnUi(Sub() Forms.frmMain.RefrToolStripMenuItem.PerformClick())
-        WaitUntil(Function() Forms.frmMain.iptxt.Text = "127.0.0.1")
+        ' Each check reaches the server, however many come in a row.
+        For check As Integer = 1 To 3
+            Dim served As Integer = IpChecks
+            OnUi(Sub() Forms.frmMain.RefrToolStripMenuItem.PerformClick())
+            WaitUntil(Function() IpChecks > served AndAlso Not Forms.frmMain.bgworkermain.IsBusy)
+            Assert.Equal("127.0.0.1", OnUi(Function() Forms.frmMain.iptxt.Text))
+        Next
         Thread.Sleep(1000)
         Assert.Empty(OpenMessageBoxes())
         Assert.Equal("Current IP : 127.0.0.1", OnUi(Function() Forms.frmMain.notico.Text))

@@ -8,6 +8,8 @@ Imports System.Threading
 Friend Module StandIn
     Private server As Process
     Private ReadOnly versionFile As String = ProgramFile("published-version.txt")
+    ''' <summary>IP checks that have reached the server.</summary>
+    Friend IpChecks As Integer
 
     Sub Publish(ByVal version As String)
         File.WriteAllText(versionFile, version)
@@ -17,6 +19,7 @@ Friend Module StandIn
         Dim port As Integer = New Uri(Environment.GetEnvironmentVariable("http_proxy")).Port
         server = Process.Start(New ProcessStartInfo("mono", "StandInServer.exe " & port & " """ & versionFile & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath})
+        AddHandler server.OutputDataReceived, Sub(sender, e) If e.Data IsNot Nothing AndAlso e.Data.StartsWith("http://checkip.dyndns.org/") Then Interlocked.Increment(IpChecks)
         server.BeginOutputReadLine()
         Do
             Try

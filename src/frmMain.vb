@@ -528,7 +528,7 @@ Public Class frmMain
             mysettings.txtfontvar = New Font(arrtxt(0), CSng(arrtxt(1)))
 
             'loading color
-            mysettings.txtcolorvar = Color.FromName(ts.ReadLine.Trim)
+            mysettings.txtcolorvar = TypeDescriptor.GetConverter(GetType(Color)).ConvertFromString(ts.ReadLine.Trim)
 
             'loading font setting
             'Replacing string pt to nothing like 9pt to 9 so it can be converted into a single
@@ -538,7 +538,7 @@ Public Class frmMain
             mysettings.ipfontvar = New Font(arrtxt(0), CSng(arrtxt(1)))
 
             'loading color
-            mysettings.ipcolorvar = Color.FromName(ts.ReadLine.Trim)
+            mysettings.ipcolorvar = TypeDescriptor.GetConverter(GetType(Color)).ConvertFromString(ts.ReadLine.Trim)
 
             'windowstartmodevar()
             mysettings.windowstartmodevar = CInt(ts.ReadLine.Trim)

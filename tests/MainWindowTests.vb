@@ -57,9 +57,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ExportThenImportBringsTheSettingsBack()
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".dat")
+        ' A colour chosen in the colour dialog has no name.
+        Dim custom As Color = Color.FromArgb(30, 144, 200)
         OnUi(Sub()
                  Settings.txtfontvar = New Font("DejaVu Sans", 10)
                  Settings.txtcolorvar = Color.Red
+                 Settings.ipcolorvar = custom
                  Settings.timertimeinmilisec = "5,0"
                  Settings.rightclickcopyipvar = False
                  Settings.playsoundvar = False
@@ -80,6 +83,7 @@ Public Class MainWindowTests
                  Assert.False(Settings.rightclickcopyipvar)
                  Assert.False(Settings.playsoundvar)
                  Assert.Equal(Color.Red, Forms.frmMain.currentiplbl.ForeColor)
+                 Assert.Equal(custom, Forms.frmMain.iptxt.ForeColor)
                  Assert.Equal(5000, Forms.frmMain.timermain.Interval)
                  Settings.Reset()
                  Forms.frmMain.SetPropertise(True)

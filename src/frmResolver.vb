@@ -13,7 +13,7 @@ Public Class frmResolver
             ' Each line of the input box is one host; Trim only strips the ends of the whole text,
             ' so the spaces on each line are kept and blank lines between entries stay in the
             ' array.
-            Dim urls As String() = Split(urltxt.Text.Trim, vbCrLf)
+            Dim urls As String() = urltxt.Text.Trim.Split({vbCrLf, vbLf}, StringSplitOptions.None)
             For z As Integer = 0 To urls.Length - 1
                 With urls(z)
                     'remove some unnecessary string from the url
@@ -69,7 +69,7 @@ Public Class frmResolver
             ' One failing lookup jumps straight to the handler, so the hosts already resolved are
             ' lost and urltxt keeps its old text.
             Try
-                ips = Split(resolvediptxt.Text.Trim, vbCrLf)
+                ips = resolvediptxt.Text.Trim.Split({vbCrLf, vbLf}, StringSplitOptions.None)
                 For ix = 0 To ips.Length - 1
                     iphe = Dns.GetHostEntry(ips(ix).Trim)
                     result &= iphe.HostName & vbCrLf

@@ -43,9 +43,11 @@ Public Class ToolTests
                  resolver.urltxt.Text = "localhost"
                  resolver.getipbtn.PerformClick()
                  Assert.Equal("127.0.0.1" & vbCrLf, resolver.resolvediptxt.Text)
+                 ' A line typed into a text box here ends in vbLf alone.
+                 resolver.resolvediptxt.Text = "127.0.0.1" & vbLf & "127.0.0.1"
                  resolver.geturlbtn.PerformClick()
-                 Assert.Equal("localhost" & vbCrLf, resolver.urltxt.Text)
-                 resolver.urltxt.Text = "localhost" & vbCrLf & Unresolvable
+                 Assert.Equal("localhost" & vbCrLf & "localhost" & vbCrLf, resolver.urltxt.Text)
+                 resolver.urltxt.Text = "localhost" & vbLf & Unresolvable
                  resolver.getipbtn.PerformClick()
                  Assert.Equal("1)  127.0.0.1" & vbCrLf & "2)  No such host is known." & vbCrLf, resolver.resolvediptxt.Text)
                  resolver.clearbtn.PerformClick()

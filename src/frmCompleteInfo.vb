@@ -166,7 +166,7 @@ Public Class frmCompleteInfo
             _currentInterface = Nothing
         End If
     End Sub
-    Private Sub ShowInterfaceDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowInterfaceDetails.Click
+    Private Sub ShowInterfaceDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowInterfaceDetails.Click, infoTree.NodeMouseDoubleClick
         ' Guards against a click before any interface node has been selected.
         If _currentInterface Is Nothing Then Exit Sub
 

@@ -25,14 +25,17 @@ Public Class ToolTests
              End Sub)
         Assert.Contains("lo" & vbCrLf & "Description: ", SaveThrough(info.savebtn))
 
-        PostUi(Sub() info.ShowInterfaceDetails.PerformClick())
-        Dim details As frmDetailedInfo = CType(WaitForForm(Function(f) TypeOf f Is frmDetailedInfo), frmDetailedInfo)
-        OnUi(Sub()
-                 Assert.Contains("Unicast Address: 127.0.0.1", details.propertieslist.Items.Cast(Of String)())
-                 Assert.Contains(details.statslist.Items.Cast(Of String)(), Function(row) row.StartsWith("Bytes Received: "))
-                 details.closebtn.PerformClick()
-             End Sub)
-        WaitUntil(Function() Not details.Visible)
+        For Each showDetails As Action In {Sub() info.ShowInterfaceDetails.PerformClick(),
+                                           Sub() CallPrivate(info.infoTree, "OnNodeMouseDoubleClick", New TreeNodeMouseClickEventArgs(info.infoTree.SelectedNode, MouseButtons.Left, 2, 0, 0))}
+            PostUi(showDetails)
+            Dim details As frmDetailedInfo = CType(WaitForForm(Function(f) TypeOf f Is frmDetailedInfo), frmDetailedInfo)
+            OnUi(Sub()
+                     Assert.Contains("Unicast Address: 127.0.0.1", details.propertieslist.Items.Cast(Of String)())
+                     Assert.Contains(details.statslist.Items.Cast(Of String)(), Function(row) row.StartsWith("Bytes Received: "))
+                     details.closebtn.PerformClick()
+                 End Sub)
+            WaitUntil(Function() Not details.Visible)
+        Next
         OnUi(Sub() info.closebtn.PerformClick())
     End Sub
 

@@ -395,6 +395,7 @@ Public Class frmMain
         If Me.WindowState = FormWindowState.Minimized OrElse Me.Visible = False Then
             Me.WindowState = FormWindowState.Normal
         End If
+        Me.Activate()
     End Sub
 
     Private Sub notico_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles notico.MouseDown

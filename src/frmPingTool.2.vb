@@ -22,12 +22,11 @@ Public Class frmPingTool
     End Sub
 
     ''' <summary>
-    ''' An empty box sends nothing; a text of only spaces passes this check but trims to an empty
-    ''' address.
+    ''' An empty box, or one holding only spaces, sends nothing.
     ''' </summary>
     Private Sub doPingAsynch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles doPingAsynch.Click
         ' Check if the string for the IP is empty or not
-        If pingIPAddress.Text.Length > 0 Then
+        If pingIPAddress.Text.Trim().Length > 0 Then
             ' Disable the button because when you click it
             ' it's not doing a reset of the asynch ping task
             doPingAsynch.Enabled = False
@@ -48,6 +47,8 @@ Public Class frmPingTool
             Catch ex As PingException
                 ' If anything happened display a errormessage.
                 MessageBox.Show("The URL/IP Address is wrong or server didnt respond.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ' No reply will come to enable the button again.
+                doPingAsynch.Enabled = True
 
                 ' Return from this function. To get out of it.
                 Return

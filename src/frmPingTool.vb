@@ -33,7 +33,7 @@ Public Class frmPingTool
     ''' </summary>
     Private str As String
     Private Sub doPingAsynch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles doPingAsynch.Click
-        If pingIPAddress.Text <> "" Then
+        If pingIPAddress.Text.Trim <> "" Then
             str = pingIPAddress.Text.Trim()
             If str.StartsWith("http://") Then
                 str = str.Remove(0, 7)
@@ -62,15 +62,17 @@ Public Class frmPingTool
             Else
                 Timer1.Enabled = False
                 ' These controls stay disabled until ShowPingResultInfo re-enables them when the
-                ' reply arrives.
+                ' reply arrives, or until a send that fails at once re-enables them below.
                 doPingAsynch.Enabled = False
                 pinguntillstopchk.Enabled = False
                 pingresultxt.Clear()
                 Try
                     ' Me is passed as the user token, but the handler never reads it.
                     ping.SendAsync(str, Me)
-                Catch ex As System.Net.NetworkInformation.PingException
+                Catch ex As System.Exception When TypeOf ex Is System.Net.NetworkInformation.PingException OrElse TypeOf ex Is System.Net.Sockets.SocketException
                     MessageBox.Show("The URL/IP Address is wrong or server didnt respond.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    doPingAsynch.Enabled = True
+                    pinguntillstopchk.Enabled = True
                     Exit Sub
                 Catch ex As System.InvalidOperationException
                     ' Ignore this exception; the operation will eventually time out.
@@ -139,10 +141,13 @@ Public Class frmPingTool
                         replydisp.AppendLine(ConvertByteBufferToString(reply.Buffer))
                     End If
                     Dim replyoptions As PingOptions = reply.Options
-                    replydisp.Append("Ttl: " & vbTab & vbTab & vbTab)
-                    replydisp.AppendLine(replyoptions.Ttl.ToString)
-                    replydisp.Append("Dont Fragment: " & vbTab & vbTab)
-                    replydisp.AppendLine(replyoptions.DontFragment.ToString)
+                    ' IPv6 replies carry no options.
+                    If replyoptions IsNot Nothing Then
+                        replydisp.Append("Ttl: " & vbTab & vbTab & vbTab)
+                        replydisp.AppendLine(replyoptions.Ttl.ToString)
+                        replydisp.Append("Dont Fragment: " & vbTab & vbTab)
+                        replydisp.AppendLine(replyoptions.DontFragment.ToString)
+                    End If
                     pingresultxt.Text = replydisp.ToString
 
                 Else
@@ -175,9 +180,9 @@ Public Class frmPingTool
         Return output
     End Function
     ''' <summary>
-    ''' Prints one line per reply, in the style of command-line ping. Only successes add a time and
-    ''' a count. A failed status or a Nothing reply is printed but not counted here; failures are
-    ''' counted only in ping_PingCompleted.
+    ''' Prints one line per reply, in the style of command-line ping. Only successes add a time. A
+    ''' failed status is counted as lost here; a Nothing reply is printed but counted only in
+    ''' ping_PingCompleted, as an error.
     ''' </summary>
     Private Sub DisplayInfo(ByVal reply As System.Net.NetworkInformation.PingReply)
         If Not reply Is Nothing Then
@@ -187,12 +192,13 @@ Public Class frmPingTool
                     pingresultxt.Text &= "Reply from " & reply.Address.ToString() & " : " & _
                     "Bytes=" & CType(reply.Buffer.Length, String) & _
                         " Time=" & CType(reply.RoundtripTime, String) & _
-                        "ms TTL=" & reply.Options.Ttl.ToString & vbNewLine
+                        "ms" & If(reply.Options Is Nothing, "", " TTL=" & reply.Options.Ttl.ToString) & vbNewLine
                     timearray.Add(reply.RoundtripTime)
                     dispSuccesscount += 1
                     dispApproxroundtime += CType(reply.RoundtripTime, Integer)
                 Else
                     pingresultxt.Text &= reply.Status.ToString & vbNewLine
+                    dispFailedcount += 1
                 End If
             Catch ex As Exception
                 pingresultxt.Text &= ex.Message & vbNewLine

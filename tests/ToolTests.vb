@@ -120,6 +120,11 @@ Public Class ToolTests
              End Sub)
         PostUi(Sub() pinger.doPingAsynch.PerformClick())
         Assert.Equal("Error: You must enter an address to ping first.", AnswerMessageBox())
+        ' A name that does not resolve fails at once, and the tool can ping again.
+        OnUi(Sub() pinger.pingIPAddress.Text = Unresolvable)
+        PostUi(Sub() pinger.doPingAsynch.PerformClick())
+        Assert.Equal("Error: The URL/IP Address is wrong or server didnt respond.", AnswerMessageBox())
+        WaitUntil(Function() pinger.doPingAsynch.Enabled AndAlso pinger.pinguntillstopchk.Enabled)
         OnUi(Sub() pinger.closebtn.PerformClick())
     End Sub
 

@@ -77,18 +77,23 @@ Private Sub font1_Click(ByVal sender As System.Object, ByVal e As System.EventAr
             Dim oldinter, temptext As String
             oldinter = autotxt.Text
             temptext = combo2.Text
-            If temptext = combo2.Items(0) Then
-                oldinter += ",0"
-                ' The value is stored as "<count>,<unit>" text, with unit 0 for seconds and 1 for
-                ' minutes; LoadSettings splits it back on the comma.
-                My.Settings.timertimeinmilisec = oldinter
-                ' Timer.Interval rejects values below 1, so a count of 0 throws here.
-                frmMain.Timer1.Interval = CalculateInterval(autotxt.Text, 0)
-            ElseIf temptext = combo2.Items(1) Then
-                oldinter += ",1"
-                My.Settings.timertimeinmilisec = oldinter
-                frmMain.Timer1.Interval = CalculateInterval(autotxt.Text, 1)
-            End If
+            Try
+                If temptext = combo2.Items(0) Then
+                    ' Timer.Interval rejects values below 1, so a count of 0 throws here, before
+                    ' the setting is written, and the timer restarts with its previous interval.
+                    frmMain.Timer1.Interval = CalculateInterval(autotxt.Text, 0)
+                    oldinter += ",0"
+                    ' The value is stored as "<count>,<unit>" text, with unit 0 for seconds and 1 for
+                    ' minutes; LoadSettings splits it back on the comma.
+                    My.Settings.timertimeinmilisec = oldinter
+                ElseIf temptext = combo2.Items(1) Then
+                    frmMain.Timer1.Interval = CalculateInterval(autotxt.Text, 1)
+                    oldinter += ",1"
+                    My.Settings.timertimeinmilisec = oldinter
+                End If
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+            End Try
             frmMain.Timer1.Start()
             oldinter = ""
         End If

@@ -105,16 +105,21 @@ Public Class frmSettings
             timer_interval = autotxt.Text
 
             ' If no unit is selected (index -1), neither branch runs, the interval setting is not
-            ' written and the timer restarts with its previous interval.
-            If combo2.SelectedIndex = 0 Then
-                timer_interval += ",0"
-                My.Settings.timertimeinmilisec = timer_interval
-                frmMain.timermain.Interval = CalculateInterval(autotxt.Text, 0)
-            ElseIf combo2.SelectedIndex = 1 Then
-                timer_interval += ",1"
-                My.Settings.timertimeinmilisec = timer_interval
-                frmMain.timermain.Interval = CalculateInterval(autotxt.Text, 1)
-            End If
+            ' written and the timer restarts with its previous interval. So does a count that is
+            ' not a number above zero, after its error message.
+            Try
+                If combo2.SelectedIndex = 0 Then
+                    frmMain.timermain.Interval = CalculateInterval(autotxt.Text, 0)
+                    timer_interval += ",0"
+                    My.Settings.timertimeinmilisec = timer_interval
+                ElseIf combo2.SelectedIndex = 1 Then
+                    frmMain.timermain.Interval = CalculateInterval(autotxt.Text, 1)
+                    timer_interval += ",1"
+                    My.Settings.timertimeinmilisec = timer_interval
+                End If
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+            End Try
 
             frmMain.timermain.Start()
             timer_interval = ""

@@ -67,6 +67,19 @@ Public Class SettingsTests
                  Assert.Equal("2", window.autotxt.Text)
              End Sub)
         ApplyAndClose(window, Function() window.timerok)
+
+        ' A count of zero is refused: the interval, its setting and the running timer stay.
+        window = OpenSettings(Function(w) w.TimerSettings)
+        OnUi(Sub() window.autotxt.Text = "0")
+        PostUi(Sub() window.timerok.PerformClick())
+        Assert.StartsWith("Error: ", AnswerMessageBox())
+        WaitUntil(Function() Not window.Visible)
+        OnUi(Sub()
+                 Assert.Equal("2,1", Settings.timertimeinmilisec)
+                 Assert.Equal(120000, Forms.frmMain.timermain.Interval)
+                 Assert.True(Forms.frmMain.timermain.Enabled)
+                 window.autotxt.Text = "2"
+             End Sub)
     End Sub
 
     <Fact>

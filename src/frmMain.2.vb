@@ -2,7 +2,8 @@ Imports System.Net
 Imports System.IO
 Public Class frmMain
     ''' <summary>
-    ''' These fields are used by both bgworkermain and bgworkerupdate.
+    ''' These fields are used by bgworkermain; bgworkerupdate, which can run at the same time,
+    ''' keeps its own.
     ''' </summary>
     Dim request As HttpWebRequest
     Dim response As HttpWebResponse
@@ -18,6 +19,8 @@ Public Class frmMain
         Try
             response = CType(request.GetResponse, HttpWebResponse)
         Catch ex As Exception
+            ' The controls are changed on the thread that owns them.
+            Me.Invoke(New MethodInvoker(Sub()
             Dim tbtxt, errortxt As String
             tbtxt = iptxt.Text
             errortxt = "Network Error"
@@ -39,11 +42,13 @@ Public Class frmMain
             End If
             ' This is cleared on failure as well, so the next real change can play its sound.
             dontplayatstart = False
+            End Sub))
             Exit Sub
         End Try
 
         reader = New StreamReader(response.GetResponseStream)
         str = reader.ReadToEnd
+        reader.Close()
 
         Dim pattern As String = "<[^>]*>"
 
@@ -52,6 +57,8 @@ Public Class frmMain
         strarray = Split(str, ":")
 
         Dim textboxtext As String
+        ' The controls are changed on the thread that owns them.
+        Me.Invoke(New MethodInvoker(Sub()
         ' The old text is kept so that the balloon and sound fire only when the shown address
         ' changes. The first success replaces "Retrieving .." and so always counts as a change.
         textboxtext = iptxt.Text
@@ -69,6 +76,7 @@ Public Class frmMain
         str = ""
         dontplayatstart = False
         iptxt.Focus()
+        End Sub))
     End Sub
 
     Friend Sub SetPropertise(Optional ByVal restoring As Boolean = False)
@@ -165,6 +173,7 @@ Public Class frmMain
     ''' </summary>
     Friend currentversion As Double = 1.12
     Private Sub bgworkerupdate_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgworkerupdate.DoWork
+        Dim request As HttpWebRequest, response As HttpWebResponse, reader As StreamReader, str As String, strarray() As String
         request = HttpWebRequest.Create("http://site.example/update/smisoftupdatecheck")
         request.Timeout = 3000
         Try
@@ -182,9 +191,10 @@ Public Class frmMain
         str = reader.ReadToEnd
         reader.Close()
         ' The reply is read as "label:version", and the version is compared to currentversion as a
-        ' Double. For example "x:1.2" gives 1.2 > 1.12, so the update prompt appears.
+        ' Double, read with a dot whatever the locale. For example "x:1.2" gives 1.2 > 1.12, so the
+        ' update prompt appears.
         strarray = Split(str, ":")
-        If CDbl(strarray(1)) > currentversion Then
+        If Double.Parse(strarray(1), Globalization.CultureInfo.InvariantCulture) > currentversion Then
             Dim dr As DialogResult = MessageBox.Show("Version " + strarray(1) + " is available. Do you want to check the website for more details now ?", "Update Notification", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If dr = Windows.Forms.DialogResult.Yes Then
                 System.Diagnostics.Process.Start("http://site.example/projects/smisoft.html")
@@ -296,6 +306,8 @@ Public Class frmMain
     ''' line by line. Both lists must change together.
     ''' </summary>
     Private Sub ExportSettings(ByVal Filename As String)
+        ' A file exported before is read-only; it is replaced.
+        If File.Exists(Filename) Then File.SetAttributes(Filename, FileAttributes.Normal)
         Dim settingsfile As StreamWriter = New StreamWriter(Filename, False)
         Try
             Dim collection As Configuration.SettingsPropertyValueCollection
@@ -348,12 +360,12 @@ Public Class frmMain
                 str = Split(settingsfile.ReadLine.Trim, ",")
                 str(1) = str(1).Remove(str(1).IndexOf("pt"))
                 .txtfontvar = New Font(str(0), CSng(str(1)))
-                ' Color.FromName gives a usable color only for named colors.
-                .txtcolorvar = Color.FromName(settingsfile.ReadLine.Trim)
+                ' The converter reads a named color as well as an "R, G, B" one.
+                .txtcolorvar = ComponentModel.TypeDescriptor.GetConverter(GetType(Color)).ConvertFromString(settingsfile.ReadLine.Trim)
                 str = Split(settingsfile.ReadLine.Trim, ",")
                 str(1) = str(1).Remove(str(1).IndexOf("pt"))
                 .ipfontvar = New Font(str(0), CSng(str(1)))
-                .ipcolorvar = Color.FromName(settingsfile.ReadLine.Trim)
+                .ipcolorvar = ComponentModel.TypeDescriptor.GetConverter(GetType(Color)).ConvertFromString(settingsfile.ReadLine.Trim)
                 .windowstartmodevar = CInt(settingsfile.ReadLine.Trim)
                 .autostartvar = CBool(settingsfile.ReadLine.Trim)
                 .rightclickcopyipvar = CBool(settingsfile.ReadLine.Trim)
@@ -377,6 +389,7 @@ Public Class frmMain
             Array.Clear(str, 0, str.Length())
         Catch ex As Exception
             MsgBox(ex.Message)
+            settingsfile.Close()
             Exit Sub
         End Try
         ' Settings are saved and applied only if every line was parsed. Any exception returns

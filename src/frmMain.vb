@@ -187,6 +187,8 @@ Public Class frmMain
             'Soon as data is retrieved the control will proceed ahead 
             'Else there will be a faster controlled thread switching between ip condition and catch portion of the code.
         Catch ex As Exception
+            'The controls are changed on the thread that owns them
+            Me.Invoke(New MethodInvoker(Sub()
             'Changing form icon text if no internet connection is present
             Dim oldtxt As String = iptxt.Text
             iptxt.Text = "Network Error"
@@ -204,6 +206,7 @@ Public Class frmMain
                 PlaySoundAfterIPChangeError()
             End If
             dontplayatstart = False
+            End Sub))
             'end operation
             Return
         End Try
@@ -220,6 +223,8 @@ Public Class frmMain
         'Attach the colon (:) to split the current ip with the ip
         strarray = Split(str, ":")
 
+        'The controls are changed on the thread that owns them
+        Me.Invoke(New MethodInvoker(Sub()
         'storing ip address to viw
         oldip = iptxt.Text
 
@@ -252,6 +257,7 @@ Public Class frmMain
         dontplayatstart = False
         'Focus On Txtbox
         iptxt.Focus()
+        End Sub))
     End Sub
     '----------------------------------------------------------------------------------
     'Check for Updates for software from Main side
@@ -287,7 +293,8 @@ Public Class frmMain
         strupdate = Split(CStr(updmsg), ":")
         backupfilepath = Application.StartupPath & "\SettingsBackup.dat"
 
-        If CDbl(strupdate(1)) > currentversion Then
+        'The version is written with a dot whatever the user's locale
+        If Double.Parse(strupdate(1), Globalization.CultureInfo.InvariantCulture) > currentversion Then
             'Before Exporting settings the function will check if auto update is enabled or not,
             'If enabled it will silently export the setting file and install update
             'If disabled it will show a confirmation on updating
@@ -298,10 +305,13 @@ Public Class frmMain
                 If dlgresult = Windows.Forms.DialogResult.Yes Then
                     If File.Exists(backupfilepath) Then File.Delete(backupfilepath)
                     ExportSettings(backupfilepath, True)
+                    'The timer and the window are changed on the thread that owns them
+                    Me.Invoke(New MethodInvoker(Sub()
                     'Stopping timermain control
                     timermain.Stop()
                     'Updating Variables
                     Me.WindowState = FormWindowState.Minimized
+                    End Sub))
                     'Opening updater process
                     Try
                         Process.Start(Application.StartupPath & "\Update.exe", """http://updates.example/updatefiles/smisoft/filelist.txt"" ""Show My IP.exe"" ""SettingsBackup.dat""")
@@ -310,11 +320,15 @@ Public Class frmMain
                     End Try
                 End If
             Else
-                ExportSettings(backupfilepath)
+                If File.Exists(backupfilepath) Then File.Delete(backupfilepath)
+                ExportSettings(backupfilepath, True)
+                'The timer and the window are changed on the thread that owns them
+                Me.Invoke(New MethodInvoker(Sub()
                 'Stopping timermain control
                 timermain.Stop()
                 'Updating Variables
                 Me.WindowState = FormWindowState.Minimized
+                End Sub))
                 'Opening updater process
                 Try
                     Process.Start(Application.StartupPath & "\Update.exe", """http://updates.example/updatefiles/smisoft/filelist.txt"" ""Show My IP.exe"" ""SettingsBackup.dat""")
@@ -466,6 +480,8 @@ Public Class frmMain
         Dim fs As StreamWriter
 
         Try
+            'A file exported before is read-only; it is replaced
+            If File.Exists(Filename) Then File.SetAttributes(Filename, FileAttributes.Normal)
             fs = New StreamWriter(Filename, False)
             With My.Settings.PropertyValues
                 fs.WriteLine(.Item("txtfontvar").SerializedValue.ToString)
@@ -497,6 +513,7 @@ Public Class frmMain
         Catch ex As Exception
             'If there is error then delete it as fast as possible
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
+            If fs IsNot Nothing Then fs.Close()
             My.Computer.FileSystem.DeleteFile(Filename, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
             Exit Sub
         End Try
@@ -552,6 +569,7 @@ Public Class frmMain
             Else
                 reg = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
                 reg.DeleteValue("ShowMyIPSoftware", False)
+                reg.Close()
             End If
 
             'rightclickcopyipvar
@@ -599,6 +617,7 @@ Public Class frmMain
             Array.Clear(arrtxt, 0, arrtxt.Length)
         Catch ex As Exception
             MsgBox(ex.Message)
+            ts.Close()
             Exit Sub
         End Try
         'When Dialog is OKed

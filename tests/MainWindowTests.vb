@@ -110,9 +110,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub UpdateCheckSaysLatestOrOffersTheNewerVersionAndStartsTheUpdater()
         Try
+            ' Also where the locale writes decimals with a comma, the server's "1.17" is this version.
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
             WaitUntil(Function() Not Forms.frmMain.bgworkerupdate.IsBusy)
             PostUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
             Assert.Equal("Info: You are using the latest version of Show My IP Software.", AnswerMessageBox())
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
 
             Publish("1.20")
             File.Delete(ProgramFile("Update.log"))
@@ -123,6 +126,7 @@ Public Class MainWindowTests
             Assert.Equal({"http://updates.example/updatefiles/smisoft/filelist.txt", "Show My IP.exe", "SettingsBackup.dat"}, File.ReadAllLines(ProgramFile("Update.log")))
             Assert.Contains("SMISoft Settings File", File.ReadAllText(ProgramFile("SettingsBackup.dat")))
         Finally
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
             Publish("1.17")
             OnUi(Sub()
                      Forms.frmMain.WindowState = FormWindowState.Normal
@@ -151,6 +155,8 @@ Public Class MainWindowTests
             OnUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
             WaitUntil(Function() File.Exists(ProgramFile("Update.log")) AndAlso File.ReadAllLines(ProgramFile("Update.log")).Length = 3)
             Assert.Contains("SMISoft Settings File", File.ReadAllText(ProgramFile("SettingsBackup.dat")))
+            ' Not read-only, so that the restarted program can delete it.
+            Assert.False(File.GetAttributes(ProgramFile("SettingsBackup.dat")).HasFlag(FileAttributes.ReadOnly))
             Assert.Empty(OpenMessageBoxes())
         Finally
             Publish("1.17")
@@ -186,6 +192,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub LogViewerListsNewestFirstCopiesAndClears()
         File.WriteAllText(ProgramFile("Log.txt"), "12/1/2026 10:00:00 AM | 10.0.0.1" & vbCrLf & "12/2/2026 11:00:00 AM | 10.0.0.2" & vbCrLf)
+        ' The viewer reads the file when it is made; the one that logged the start goes.
+        OnUi(Sub() Forms.frmLogViewer = Nothing)
         PostUi(Sub() Forms.frmMain.LogViewerToolStripMenuItem.PerformClick())
         Dim viewer As frmLogViewer = CType(WaitForForm(Function(f) TypeOf f Is frmLogViewer), frmLogViewer)
         OnUi(Sub()

@@ -314,7 +314,7 @@ Public Class frmMain
                     End Sub))
                     'Opening updater process
                     Try
-                        Process.Start(Application.StartupPath & "\Update.exe", """http://updates.example/updatefiles/smisoft/filelist.txt"" ""Show My IP.exe"" ""SettingsBackup.dat""")
+                        Process.Start(Application.StartupPath & "\Update.exe", """https://updates.example/updatefiles/smisoft/filelist.txt"" ""Show My IP.exe"" ""SettingsBackup.dat""")
                     Catch er As Exception
                         Me.Invoke(New MsgBoxDelegate(AddressOf FuncMsgBox), er.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
@@ -331,7 +331,7 @@ Public Class frmMain
                 End Sub))
                 'Opening updater process
                 Try
-                    Process.Start(Application.StartupPath & "\Update.exe", """http://updates.example/updatefiles/smisoft/filelist.txt"" ""Show My IP.exe"" ""SettingsBackup.dat""")
+                    Process.Start(Application.StartupPath & "\Update.exe", """https://updates.example/updatefiles/smisoft/filelist.txt"" ""Show My IP.exe"" ""SettingsBackup.dat""")
                 Catch er As Exception
                     Me.Invoke(New MsgBoxDelegate(AddressOf FuncMsgBox), er.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try

@@ -123,7 +123,7 @@ Public Class MainWindowTests
             PostUi(Sub() Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick())
             Assert.Equal("Update Notification: Version 1.20 is available. Do you want to download & install the updates now ?", AnswerMessageBox(DialogResult.Yes))
             WaitUntil(Function() File.Exists(ProgramFile("Update.log")) AndAlso File.ReadAllLines(ProgramFile("Update.log")).Length = 3)
-            Assert.Equal({"http://updates.example/updatefiles/smisoft/filelist.txt", "Show My IP.exe", "SettingsBackup.dat"}, File.ReadAllLines(ProgramFile("Update.log")))
+            Assert.Equal({"https://updates.example/updatefiles/smisoft/filelist.txt", "Show My IP.exe", "SettingsBackup.dat"}, File.ReadAllLines(ProgramFile("Update.log")))
             Assert.Contains("SMISoft Settings File", File.ReadAllText(ProgramFile("SettingsBackup.dat")))
         Finally
             Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing

@@ -42,10 +42,9 @@ Public Class frmPingTool
             ElseIf str.StartsWith("ftp://") Then
                 str = str.Remove(0, 6)
             End If
-            If str.EndsWith("/") Then
-                ' EndsWith already proved the last character is a slash, so LastIndexOf points at
-                ' it and Remove cuts only that character.
-                str = str.Remove(str.LastIndexOf("/"))
+            If str.Contains("/") Then
+                ' Everything from the first slash on is cut, the path as well as a final slash.
+                str = str.Remove(str.IndexOf("/"))
             End If
             ' In repeated mode this button toggles. A click while the timer runs stops the run;
             ' otherwise the counters reset and a run starts. Exit Sub skips the sleep below.

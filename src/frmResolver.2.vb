@@ -31,31 +31,38 @@ Public Class frmResolver
             ' Get the Text within the textbox
             Dim site As String
 
-            ' Trim the text and put it in
-            site = urltxt.Text.Trim()
+            ' Each line of the box is one site.
+            For Each line As String In urltxt.Text.Trim().Split({vbCrLf, vbLf}, StringSplitOptions.None)
+                ' Trim the text and put it in
+                site = line.Trim()
 
-            ' Special condition for the Dns.GetHostAddresses
-            If site.StartsWith("http://") Then
-                ' Remove "http://" part
-                site = site.Remove(0, 7)
-            End If
+                ' Special condition for the Dns.GetHostAddresses
+                If site.StartsWith("http://") Then
+                    ' Remove "http://" part
+                    site = site.Remove(0, 7)
+                ElseIf site.StartsWith("https://") Then
+                    site = site.Remove(0, 8)
+                End If
+                ' Remove a path after the host
+                If site.Contains("/") Then site = site.Remove(site.IndexOf("/"))
 
-            Try
-                ' Get the ip address for the "site" url and pass it to ips array 
-                ips = Dns.GetHostAddresses(site)
+                Try
+                    ' Get the ip address for the "site" url and pass it to ips array 
+                    ips = Dns.GetHostAddresses(site)
 
-                Dim ip As IPAddress
+                    Dim ip As IPAddress
 
-                ' Populate all ipaddresses resolved to the textbox
-                For Each ip In ips
-                    ' Every address gets a trailing CRLF, e.g. "a" and "b" give "a" CRLF "b" CRLF.
-                    resolvediptxt.Text += ip.ToString() & vbCrLf
-                Next
+                    ' Populate all ipaddresses resolved to the textbox
+                    For Each ip In ips
+                        ' Every address gets a trailing CRLF, e.g. "a" and "b" give "a" CRLF "b" CRLF.
+                        resolvediptxt.Text += ip.ToString() & vbCrLf
+                    Next
 
-            Catch ex As Exception
-                ' Show error if something is wrong
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
-            End Try
+                Catch ex As Exception
+                    ' Show error if something is wrong
+                    MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
+                End Try
+            Next
         Else
             ' Show Information box if the textbox is empty
             MsgBox("URL text is empty", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "URL Empty")
@@ -81,7 +88,7 @@ Public Class frmResolver
                 Dim iplines As String()
                 ' Trim the text and ...
                 ' split all multiple lines if there are any addresses on multiple lines
-                iplines = Split(resolvediptxt.Text.Trim(), vbCrLf)
+                iplines = resolvediptxt.Text.Trim().Split({vbCrLf, vbLf}, StringSplitOptions.None)
 
                 Dim i As Integer
 

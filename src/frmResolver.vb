@@ -10,11 +10,11 @@ Public Class frmResolver
 
         'check if url is empty
         If urltxt.Text <> "" Then
-            ' Each line of the input box is one host; Trim only strips the ends of the whole text,
-            ' so the spaces on each line are kept and blank lines between entries stay in the
-            ' array.
+            ' Each line of the input box is one host; each line is trimmed below, and blank lines
+            ' between entries stay in the array.
             Dim urls As String() = urltxt.Text.Trim.Split({vbCrLf, vbLf}, StringSplitOptions.None)
             For z As Integer = 0 To urls.Length - 1
+                urls(z) = urls(z).Trim
                 With urls(z)
                     'remove some unnecessary string from the url
                     If .StartsWith("http://") Then
@@ -25,10 +25,10 @@ Public Class frmResolver
                         urls(z) = .Remove(0, 6)
                     End If
                 End With
-                If urls(z).EndsWith("/") Then
-                    ' Only the final slash is cut, so "example.com/" becomes "example.com" but any
-                    ' path before that slash stays in the name passed to DNS.
-                    urls(z) = urls(z).Remove(urls(z).LastIndexOf("/"))
+                If urls(z).Contains("/") Then
+                    ' Everything from the first slash on is cut, so "example.com/" and
+                    ' "example.com/a/b" both become "example.com".
+                    urls(z) = urls(z).Remove(urls(z).IndexOf("/"))
                 End If
                 Try
                     iphostent = Dns.GetHostAddresses(urls(z))
@@ -71,7 +71,8 @@ Public Class frmResolver
             Try
                 ips = resolvediptxt.Text.Trim.Split({vbCrLf, vbLf}, StringSplitOptions.None)
                 For ix = 0 To ips.Length - 1
-                    iphe = Dns.GetHostEntry(ips(ix).Trim)
+                    ' A line-number prefix such as "1)  " is cut before the lookup.
+                    iphe = Dns.GetHostEntry(ips(ix).Substring(ips(ix).IndexOf(")") + 1).Trim)
                     result &= iphe.HostName & vbCrLf
                 Next
                 urltxt.Text = result

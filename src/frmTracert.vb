@@ -43,8 +43,8 @@ Public Class frmTracert
             ElseIf str.StartsWith("ftp://") Then
                 str = str.Remove(0, 6)
             End If
-            If str.EndsWith("/") Then
-                str = str.Remove(str.LastIndexOf("/"))
+            If str.Contains("/") Then
+                str = str.Remove(str.IndexOf("/"))
             End If
 
         End If
@@ -60,6 +60,7 @@ Public Class frmTracert
         Try
             routeTracer.HostNameOrAddress = str
             LV1.Items.Clear()
+            selitem = Nothing
             routeTracer.Trace(timeouttxt.Text.Trim, maxhopstxt.Text.Trim)
             ' Start stays disabled until tracert_Done enables it again. If Trace throws, this line
             ' is skipped and the button stays enabled.
@@ -75,8 +76,8 @@ Public Class frmTracert
     Private delg As ThreadSwitch
     ''' <summary>
     ''' The delegate is invoked directly, so CallBackHost runs on the thread that completes the
-    ''' lookup. A SocketException from a failed lookup is only logged, and the name cell stays as it
-    ''' was.
+    ''' lookup and sets the name cell through Invoke, on the thread that owns the list. A
+    ''' SocketException from a failed lookup is only logged, and the name cell stays as it was.
     ''' </summary>
     Private Sub OnGetHostEntry(ByVal ar As IAsyncResult)
         Try
@@ -90,7 +91,8 @@ Public Class frmTracert
     Private Sub CallBackHost(ByVal ar As IAsyncResult)
         ' The sub-item passed as the lookup state is the same object already placed in the row, so
         ' setting its text updates that cell.
-        CType(ar.AsyncState, ListViewItem.ListViewSubItem).Text = Dns.EndGetHostEntry(ar).HostName
+        Dim hostName As String = Dns.EndGetHostEntry(ar).HostName
+        Me.Invoke(New MethodInvoker(Sub() CType(ar.AsyncState, ListViewItem.ListViewSubItem).Text = hostName))
     End Sub
 
     Private Sub tracert_RouteNodeFound(ByVal sender As Object, ByVal e As RouteNodeFoundEventArgs)
@@ -125,8 +127,8 @@ Public Class frmTracert
 #Region " Trace Copy "
 
     Private Sub LV1_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles LV1.ItemSelectionChanged
-        ' Stores the item whose selection changed, whether it was selected or deselected.
-        selitem = e.Item
+        ' Stores the item just selected; a deselected item leaves nothing to copy.
+        If e.IsSelected Then selitem = e.Item Else selitem = Nothing
     End Sub
 
     Private Sub copybtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copybtn.Click
@@ -157,6 +159,7 @@ Public Class frmTracert
     Private Sub clearbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clearbtn.Click
         hopes = 0
         LV1.Items.Clear()
+        selitem = Nothing
     End Sub
 
 #End Region

@@ -53,6 +53,12 @@ Public Class ToolTests
                  resolver.urltxt.Text = "localhost" & vbLf & Unresolvable
                  resolver.getipbtn.PerformClick()
                  Assert.Equal("1)  127.0.0.1" & vbCrLf & "2)  No such host is known." & vbCrLf, resolver.resolvediptxt.Text)
+                 ' Spaces round a line and a path after the host are cut; Get URL reads the numbered lines.
+                 resolver.urltxt.Text = " localhost " & vbLf & "http://localhost/path/x"
+                 resolver.getipbtn.PerformClick()
+                 Assert.Equal("1)  127.0.0.1" & vbCrLf & "2)  127.0.0.1" & vbCrLf, resolver.resolvediptxt.Text)
+                 resolver.geturlbtn.PerformClick()
+                 Assert.Equal("localhost" & vbCrLf & "localhost" & vbCrLf, resolver.urltxt.Text)
                  resolver.clearbtn.PerformClick()
                  resolver.urltxt.Text = Unresolvable
              End Sub)

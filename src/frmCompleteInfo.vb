@@ -58,7 +58,7 @@ Public Class frmCompleteInfo
 
                 'Add Description property
                 Dim node As New TreeNode()
-                node.Text = "Description: " + IIf(macAddress.ToString = String.Empty, "None", iinterface.Description)
+                node.Text = "Description: " + IIf(iinterface.Description = String.Empty, "None", iinterface.Description)
                 str = str + node.Text
                 str = str + vbNewLine
                 interfaceNode.Nodes.Add(node)

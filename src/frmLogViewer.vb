@@ -1,7 +1,7 @@
 Imports Microsoft.VisualBasic.FileIO
 
 Public Class frmLogViewer
-    Private filename As String
+    Private filename As String = Application.StartupPath & "\Log.txt"
 
     Private Sub LoadLogFile()
 
@@ -123,8 +123,8 @@ Public Class frmLogViewer
             item.Text = LV1.Items.Count + 1
             item.SubItems.AddRange(New String() {dt & " " & tt, ip})
 
-            'Add to listview
-            LV1.Items.Add(item)
+            'Add to listview, on top as the newest
+            LV1.Items.Insert(0, item)
 
             'add to file
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Log.txt", dt & " " & _

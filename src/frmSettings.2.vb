@@ -209,6 +209,7 @@ Private Sub font1_Click(ByVal sender As System.Object, ByVal e As System.EventAr
             ' The value name must match the one written above. Passing False means a missing value
             ' is not an error.
             mykeyx.DeleteValue("ShowMyIPSoftware", False)
+            mykeyx.Close()
 
         End If
 

@@ -216,6 +216,9 @@ Public Class frmSettings
         With My.Settings
             .autostartvar = False
             autostart.Checked = False
+            Using Regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+                Regkey.DeleteValue("ShowMyIPSoftware", False)
+            End Using
 
             .rightclickcopyipvar = True
             rightclickcopy.Checked = True
@@ -244,6 +247,7 @@ Public Class frmSettings
                 ' Passing False to DeleteValue means a value that is already absent raises no
                 ' error.
                 Regkey.DeleteValue("ShowMyIPSoftware", False)
+                Regkey.Close()
             End If
 
             If rightclickcopy.Checked = True Then

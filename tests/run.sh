@@ -16,8 +16,8 @@ run_tests() {
     http_proxy=http://127.0.0.1:18181 MONO_IOMAP=all timeout 1200 mono xunit.console.exe ShowMyIP.Tests.dll -noappdomain -parallel none "$@"
 }
 
-# Mono's Windows Forms now and then dies of a native crash (the program changes controls from its
-# worker threads); a run that ends by a signal is run once more. A failed test is not.
+# Should Mono's Windows Forms die of a native crash, a run that ends by a signal is run once more.
+# A failed test is not.
 status=0
 run_tests "$@" || status=$?
 if [ "$status" -gt 128 ]; then

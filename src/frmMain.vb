@@ -320,7 +320,6 @@ Public Class frmMain
                     End Try
                 End If
             Else
-                If File.Exists(backupfilepath) Then File.Delete(backupfilepath)
                 ExportSettings(backupfilepath, True)
                 'The timer and the window are changed on the thread that owns them
                 Me.Invoke(New MethodInvoker(Sub()

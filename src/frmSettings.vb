@@ -282,9 +282,9 @@ Public Class frmSettings
         End If
     End Sub
     Private Sub autostartdefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles autostartdefaults.Click
-        ' The stored value and the list index run in opposite directions: index 0 "Minimized" is
-        ' stored as 1 and index 1 "Normal" as 0, so default 0 selects "Normal".
-        My.Settings.windowstartmodevar = 0
+        ' The stored value is a FormWindowState, while the list shows index 0 "Minimized" and
+        ' index 1 "Normal", so the default, Normal, selects index 1.
+        My.Settings.windowstartmodevar = FormWindowState.Normal
         combo1.SelectedIndex = 1
 
         My.Settings.autocheckupdatevar = False
@@ -295,9 +295,9 @@ Public Class frmSettings
     End Sub
     Private Sub autostartok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles autostartok.Click
         If combo1.SelectedIndex = 0 Then
-            My.Settings.windowstartmodevar = 1
+            My.Settings.windowstartmodevar = FormWindowState.Minimized
         ElseIf combo1.SelectedIndex = 1 Then
-            My.Settings.windowstartmodevar = 0
+            My.Settings.windowstartmodevar = FormWindowState.Normal
         End If
 
         If autocheckupdatechk.Checked = True Then
@@ -451,7 +451,7 @@ Public Class frmSettings
         ' skipped.
         combo2.SelectedIndex = 0
 
-        If My.Settings.windowstartmodevar = 0 Then
+        If My.Settings.windowstartmodevar = FormWindowState.Normal Then
             combo1.SelectedIndex = 1
         Else
             combo1.SelectedIndex = 0

@@ -18,7 +18,7 @@ Public Class frmMain
     Dim SFD1 As SaveFileDialog
     Dim dontplayatstart As Boolean = True
     Friend currentversion As Double = 1.17
-    Dim beat As Boolean = True
+    Dim setlogviewericon As Boolean = True
     '----------------------------------------------------------------------------------
     Public Sub New()
         'Initialize the Form
@@ -464,9 +464,9 @@ Public Class frmMain
     Private Sub LogViewerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogViewerToolStripMenuItem.Click
         If My.Settings.logvar = True Then
             'Add Icon Only once
-            If beat Then
+            If setlogviewericon Then
                 frmLogViewer.Icon = Me.Icon
-                beat = False
+                setlogviewericon = False
             End If
             frmLogViewer.ShowDialog()
         Else

@@ -28,7 +28,7 @@ Public Class frmPingTool
     ''' </summary>
     Private dispSuccesscount, dispFailedcount, dispApproxroundtime As Integer
     ''' <summary>
-    ''' Holds the cleaned target host. Timer1_Tick and the DNS lookup in TimerStartStopStruct read
+    ''' Holds the cleaned target host. Timer1_Tick and the DNS lookup in TimerStartStop read
     ''' it later.
     ''' </summary>
     Private str As String
@@ -50,12 +50,12 @@ Public Class frmPingTool
             ' otherwise the counters reset and a run starts. Exit Sub skips the sleep below.
             If pinguntillstopchk.Checked Then
                 If Timer1.Enabled Then
-                    TimerStartStopStruct(0)
+                    TimerStartStop(0)
                 Else
                     dispSuccesscount = 0
                     dispFailedcount = 0
                     dispApproxroundtime = 0
-                    TimerStartStopStruct(1)
+                    TimerStartStop(1)
                 End If
                 Exit Sub
             Else
@@ -234,7 +234,7 @@ Public Class frmPingTool
     ''' State 0 stops the run and prints the summary, state 1 resolves the host and starts the run,
     ''' and any other value does nothing.
     ''' </summary>
-    Private Sub TimerStartStopStruct(ByVal state As Integer)
+    Private Sub TimerStartStop(ByVal state As Integer)
 
 
         If state = 0 Then

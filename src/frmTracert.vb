@@ -22,7 +22,7 @@ Public Class frmTracert
     Private item As ListViewItem
     Private selitem As ListViewItem
     Private hostNameItem As ListViewItem.ListViewSubItem
-    Private hopes As Integer = 0
+    Private hops As Integer = 0
     Private str As String
 #End Region
     ''' <summary>
@@ -56,7 +56,7 @@ Public Class frmTracert
             Exit Sub
         End If
         ' The hop counter restarts so that the first hop of a new trace is numbered 1.
-        hopes = 0
+        hops = 0
         Try
             routeTracer.HostNameOrAddress = str
             LV1.Items.Clear()
@@ -96,11 +96,11 @@ Public Class frmTracert
     End Sub
 
     Private Sub tracert_RouteNodeFound(ByVal sender As Object, ByVal e As RouteNodeFoundEventArgs)
-        hopes += 1
+        hops += 1
         item = New ListViewItem
         ' Sub-items are added in a fixed order: hop, address, name, time. The copy handler reads
         ' them by these indexes.
-        item.Text = hopes
+        item.Text = hops
         item.SubItems.Add(e.Node.Address.ToString)
         hostNameItem = New ListViewItem.ListViewSubItem
         If e.Node.Status = IPStatus.Success Then
@@ -157,7 +157,7 @@ Public Class frmTracert
 #Region " Form Close"
 
     Private Sub clearbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clearbtn.Click
-        hopes = 0
+        hops = 0
         LV1.Items.Clear()
         selitem = Nothing
     End Sub

@@ -22,7 +22,7 @@ Public Class frmCompleteInfo
         'interfaces parameter holds all the network interfaces
         'of this machine. Let's now load the TreeView
 
-        str = str + Now() + "  " + System.Net.Dns.GetHostName().ToString + vbNewLine + vbNewLine
+        str = str + Now() + "  " + System.Net.Dns.GetHostName() + vbNewLine + vbNewLine
         ' Pairs with EndUpdate below so the tree redraws once after all nodes are added. Both
         ' calls must stay paired.
         infoTree.BeginUpdate()

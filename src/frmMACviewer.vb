@@ -104,7 +104,7 @@ Public Class frmMACviewer
     End Function
 
     Private Sub SetHostName()
-        hostnametxt.Text = Dns.GetHostName.ToString
+        hostnametxt.Text = Dns.GetHostName()
     End Sub
 
     Private Sub searchbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles searchbtn.Click

@@ -290,7 +290,7 @@ Public Class frmMain
         readerupdate = New StreamReader(responseupdate.GetResponseStream())
         updmsg = readerupdate.ReadToEnd()
         readerupdate.Close()
-        strupdate = Split(CStr(updmsg), ":")
+        strupdate = Split(updmsg, ":")
         backupfilepath = Application.StartupPath & "\SettingsBackup.dat"
 
         'The version is written with a dot whatever the user's locale

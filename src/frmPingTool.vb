@@ -175,8 +175,7 @@ Public Class frmPingTool
 
     Private Function ConvertByteBufferToString(ByVal inputBuffer() As Byte) As String
         ' The echo payload is decoded as ASCII, so bytes above 127 appear as '?'.
-        Dim output As String = System.Text.Encoding.ASCII.GetString(inputBuffer, 0, inputBuffer.Length)
-        Return output
+        Return System.Text.Encoding.ASCII.GetString(inputBuffer, 0, inputBuffer.Length)
     End Function
     ''' <summary>
     ''' Prints one line per reply, in the style of command-line ping. Only successes add a time. A
@@ -189,8 +188,8 @@ Public Class frmPingTool
             Try
                 If reply.Status = System.Net.NetworkInformation.IPStatus.Success Then
                     pingresultxt.Text &= "Reply from " & reply.Address.ToString() & " : " & _
-                    "Bytes=" & CType(reply.Buffer.Length, String) & _
-                        " Time=" & CType(reply.RoundtripTime, String) & _
+                    "Bytes=" & reply.Buffer.Length & _
+                        " Time=" & reply.RoundtripTime & _
                         "ms" & If(reply.Options Is Nothing, "", " TTL=" & reply.Options.Ttl.ToString) & vbNewLine
                     timearray.Add(reply.RoundtripTime)
                     dispSuccesscount += 1
@@ -269,12 +268,11 @@ Public Class frmPingTool
         If pinguntillstopchk.Checked = True Then
             If Not statsreply Is Nothing And timearray.Count > 0 Then
                 timearray.Sort()
-                Dim replydisp As TextBox = pingresultxt
-                replydisp.Text &= vbNewLine & "Ping statistics for " & statsreply.Address.ToString() & " :" & vbNewLine & vbTab & "Packets: Sent = " & CType(dispSuccesscount + dispFailedcount, String) _
-        & ", Received = " & CType(dispSuccesscount, String) & _
-                    ",  Lost = " & CType(dispFailedcount, String) & " (" & CType(100 * dispFailedcount / (dispSuccesscount + dispFailedcount), String) & "% loss)" & _
-                        vbNewLine & "Approximate round trip times in milli-seconds:" & vbNewLine & vbTab & "Minimum = " & CType(timearray(0), String) & _
-                          ", Maximum = " & CType(timearray(timearray.Count - 1), String) & _
+                pingresultxt.Text &= vbNewLine & "Ping statistics for " & statsreply.Address.ToString() & " :" & vbNewLine & vbTab & "Packets: Sent = " & dispSuccesscount + dispFailedcount _
+        & ", Received = " & dispSuccesscount & _
+                    ",  Lost = " & dispFailedcount & " (" & 100 * dispFailedcount / (dispSuccesscount + dispFailedcount) & "% loss)" & _
+                        vbNewLine & "Approximate round trip times in milli-seconds:" & vbNewLine & vbTab & "Minimum = " & timearray(0) & _
+                          ", Maximum = " & timearray(timearray.Count - 1) & _
                           ", Average = " & (dispApproxroundtime / dispSuccesscount).ToString & vbNewLine
                 ' Clearing the times means a second call within the same run prints nothing. The
                 ' counters are reset only when the next run starts.
